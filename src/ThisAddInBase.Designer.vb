@@ -1,0 +1,232 @@
+Option Strict Off
+Option Explicit On
+
+<Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute(0),  _
+ System.Security.Permissions.PermissionSetAttribute(System.Security.Permissions.SecurityAction.Demand, Name:="FullTrust")>  _
+Partial Public NotInheritable Class ThisAddIn
+    Inherits Microsoft.Office.Tools.Outlook.OutlookAddIn
+    Implements Microsoft.VisualStudio.Tools.Office.IOfficeEntryPoint
+    
+    Friend WithEvents CustomTaskPanes As Microsoft.Office.Tools.CustomTaskPaneCollection
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0")>  _
+    Friend WithEvents Application As Microsoft.Office.Interop.Outlook.Application
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Public Sub New()
+        MyBase.New("AddIn", "ThisAddIn")
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Protected Overrides Sub Initialize()
+        MyBase.Initialize
+        Me.Application = Me.GetHostItem(Of Microsoft.Office.Interop.Outlook.Application)(GetType(Microsoft.Office.Interop.Outlook.Application), "Application")
+        Globals.ThisAddIn = Me
+        System.Windows.Forms.Application.EnableVisualStyles
+        Me.InitializeCachedData
+        Me.InitializeControls
+        Me.InitializeComponents
+        Me.InitializeData
+    End Sub
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Protected Overrides Sub FinishInitialization()
+        Me.OnStartup
+    End Sub
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Protected Overrides Sub InitializeDataBindings()
+        Me.BeginInitialization
+        Me.BindToData
+        Me.EndInitialization
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Private Sub InitializeCachedData()
+        If (Not (Me.DataHost) Is Nothing) Then
+            If Me.DataHost.IsCacheInitialized Then
+                Me.DataHost.FillCachedData(Me)
+            End If
+        End If
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Private Sub InitializeData()
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Private Sub BindToData()
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Private Sub StartCaching(ByVal MemberName As String)
+        Me.DataHost.StartCaching(Me, MemberName)
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Private Sub StopCaching(ByVal MemberName As String)
+        Me.DataHost.StopCaching(Me, MemberName)
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Private Function IsCached(ByVal MemberName As String) As Boolean
+        Return Me.DataHost.IsCached(Me, MemberName)
+    End Function
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Private Sub BeginInitialization()
+        Me.BeginInit
+        Me.CustomTaskPanes.BeginInit
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Private Sub EndInitialization()
+        Me.CustomTaskPanes.EndInit
+        Me.EndInit
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Private Sub InitializeControls()
+        Me.CustomTaskPanes = New Microsoft.Office.Tools.CustomTaskPaneCollection(Me.ItemProvider, Me.HostContext, "CustomTaskPanes", Me, "CustomTaskPanes")
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Private Sub InitializeComponents()
+    End Sub
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Private Function NeedsFill(ByVal MemberName As String) As Boolean
+        Return Me.DataHost.NeedsFill(Me, MemberName)
+    End Function
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
+    Protected Overrides Sub OnShutdown()
+        Me.CustomTaskPanes.Dispose
+        MyBase.OnShutdown
+    End Sub
+End Class
+
+<System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0")>  _
+Friend NotInheritable Class Globals
+    
+    Private Shared _ThisAddIn As ThisAddIn
+    
+    Private Shared _ThisRibbonCollection As ThisRibbonCollection
+    
+    Private Shared _ThisFormRegionCollection As ThisFormRegionCollection
+    
+    Private Sub New()
+        MyBase.New
+    End Sub
+    
+    Friend Shared Property ThisAddIn() As ThisAddIn
+        Get
+            Return Globals._ThisAddIn
+        End Get
+        Set
+            If (Globals._ThisAddIn Is Nothing) Then
+                Globals._ThisAddIn = value
+            Else
+                Throw New System.NotSupportedException()
+            End If
+        End Set
+    End Property
+    
+    Friend Shared ReadOnly Property Ribbons() As ThisRibbonCollection
+        Get
+            If (Globals._ThisRibbonCollection Is Nothing) Then
+                Globals._ThisRibbonCollection = New ThisRibbonCollection
+            End If
+            Return Globals._ThisRibbonCollection
+        End Get
+    End Property
+    
+    Friend Shared ReadOnly Property FormRegions() As ThisFormRegionCollection
+        Get
+            If (Globals._ThisFormRegionCollection Is Nothing) Then
+                Globals._ThisFormRegionCollection = New ThisFormRegionCollection(ThisAddIn.GetFormRegions)
+            End If
+            Return Globals._ThisFormRegionCollection
+        End Get
+    End Property
+End Class
+
+<System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0"),  _
+ System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+Friend NotInheritable Class ThisRibbonCollection
+    Inherits Microsoft.Office.Tools.Ribbon.RibbonReadOnlyCollection
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Friend Default ReadOnly Property Item(ByVal inspector As Microsoft.Office.Interop.Outlook.Inspector) As ThisRibbonCollection
+        Get
+            Return Me.GetRibbonContextCollection(Of ThisRibbonCollection)(inspector)
+        End Get
+    End Property
+End Class
+
+<System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+Friend NotInheritable Class ThisFormRegionCollection
+    Inherits Microsoft.Office.Tools.Outlook.FormRegionReadOnlyCollection
+    
+    Public Sub New(ByVal list As System.Collections.Generic.IList(Of Microsoft.Office.Tools.Outlook.IFormRegion))
+        MyBase.New(list)
+    End Sub
+    
+    Friend Default ReadOnly Property Item(ByVal explorer As Microsoft.Office.Interop.Outlook.Explorer) As WindowFormRegionCollection
+        Get
+            Return Globals.ThisAddIn.GetFormRegions(Of WindowFormRegionCollection)(explorer)
+        End Get
+    End Property
+    
+    Friend Default ReadOnly Property Item(ByVal inspector As Microsoft.Office.Interop.Outlook.Inspector) As WindowFormRegionCollection
+        Get
+            Return Globals.ThisAddIn.GetFormRegions(Of WindowFormRegionCollection)(inspector)
+        End Get
+    End Property
+End Class
+
+<System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+Friend NotInheritable Class WindowFormRegionCollection
+    Inherits Microsoft.Office.Tools.Outlook.FormRegionReadOnlyCollection
+    
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Public Sub New()
+        MyBase.New
+    End Sub
+End Class
