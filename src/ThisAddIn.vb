@@ -73,6 +73,26 @@ Public Partial Class ThisAddIn
 
     End Sub
 
+    ' コマンドバーに設定ボタンを追加する
+    Private Sub AddConfigButton()
+
+        Dim Program As System.Type = System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType
+        Dim Method As System.Reflection.MethodInfo = System.Reflection.MethodBase.GetCurrentMethod
+
+        Dim commandBar As CommandBar = Application.ActiveExplorer.CommandBars("Standard")
+
+        configButton = commandBar.Controls.Add(MsoControlType.msoControlButton)
+        configButton.Caption = My.Application.Info.Title
+        configButton.Style = MsoButtonStyle.msoButtonCaption
+        configButton.Tag = My.Application.Info.AssemblyName
+        AddHandler configButton.Click, AddressOf ConfigButton_Click
+
+        If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
+            My.Application.Log.WriteEntry(Program.Name & "." & Method.Name & " end", TraceEventType.Verbose)
+        End If
+
+    End Sub
+
     ' コマンドバーのボタンがクリックされたとき
     Private Sub ConfigButton_Click(ByVal buttonControl As CommandBarButton, ByRef Cancel As Boolean)
 
