@@ -11,7 +11,7 @@ Module Program
     Private host As New Outlook.Application
 
     Function Main(ByVal args() As String) As Integer
-        If args.Length = 0 OrElse (args(0) <> "config" AndAlso (args(0) <> "send" OrElse args.Length < 2)) Then
+        If Not ((args.Length = 1 AndAlso args(0) = "config") OrElse (args.Length = 2 AndAlso args(0) = "send")) Then
             Console.Error.WriteLine("usage: Example.exe config | send MAILFILE")
             Return 2
         End If
