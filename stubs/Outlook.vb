@@ -137,7 +137,7 @@ Namespace Microsoft.Office.Interop.Outlook
             End Get
         End Property
 
-        ' Whether Display opened the mail; there is no inspector window here.
+        ' Whether Display opened the mail.
         Public ReadOnly Property Displayed() As Boolean
             Get
                 Return _displayed
@@ -148,8 +148,10 @@ Namespace Microsoft.Office.Interop.Outlook
         Public Sub Save()
         End Sub
 
+        ' There is no inspector window here: the opened mail is shown as a console line.
         Public Sub Display()
             _displayed = True
+            Console.WriteLine("Opened: " & Subject)
         End Sub
 
         ' A send that no ItemSend handler cancels puts the mail into the Outbox.
