@@ -56,7 +56,9 @@ Public Class CheckRecipientsDialogTests
 
     <Fact>
     Public Sub AddToSafeListSavesANewAddressAndRefusesOneAnEntryMatches()
-        Settings.CheckRecipients.Add("@example\.com$")
+        ' Assigned as the settings dialog saves it: Mono writes a list that is changed in place only
+        ' after such an assignment.
+        Settings.CheckRecipients = New System.Collections.Specialized.StringCollection From {"@example\.com$"}
         Dim result As New CheckResult
         result.AddRecipientInfo(NewRecipientInfo("1", "Bob", "bob@example.org", Color.Red))
         result.AddRecipientInfo(NewRecipientInfo("1", "Alice", "alice@example.com", Color.Black))
