@@ -170,7 +170,8 @@ Public Class CheckRecipientsDialog
         Next
 
         If canAdd Then
-            My.Settings.CheckRecipients.Add(checkAddress)
+            ' Escaped and anchored, the entry matches this address alone.
+            My.Settings.CheckRecipients.Add("^" & Regex.Escape(checkAddress) & "$")
             My.Settings.Save()
             ' Only the clicked row is recoloured. Other rows with the same address keep their
             ' colour.

@@ -623,6 +623,8 @@ Public Class ConfigDialog
                 My.Application.Log.WriteException(ex)
             End If
 
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+
         End Try
 
         If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
@@ -651,9 +653,13 @@ Public Class ConfigDialog
                     ' The user.config file is replaced at once, before OK is pressed. Cancel does
                     ' not undo an import. Each import overwrites the single ".backup" copy, and
                     ' the backup is taken before the overwrite so the previous file survives a
-                    ' failed copy.
+                    ' failed copy. Before the first save there is neither the file nor its
+                    ' folder, and nothing to back up.
                     Dim config As Configuration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.PerUserRoamingAndLocal)
-                    File.Copy(config.FilePath, config.FilePath & ".backup", True)
+                    Directory.CreateDirectory(Path.GetDirectoryName(config.FilePath))
+                    If File.Exists(config.FilePath) Then
+                        File.Copy(config.FilePath, config.FilePath & ".backup", True)
+                    End If
                     File.Copy(dlg.FileName, config.FilePath, True)
                     ' My.Settings keeps its values in memory, so it has to re-read the copied file
                     ' before LoadConfig can show the imported values.

@@ -72,10 +72,10 @@ Public Class NotifyForm
         ' Whole seconds left until delivery; zero or negative once that time has passed.
         Dim count As Long = DateDiff(DateInterval.Second, Now, _DeferredDeliveryTime)
         Me.LabelCountDown.Text = String.Format(My.Resources.LabelCountDown, count)
-        ' The form is shown only on a tick where exactly 30 seconds remain; if no tick lands on 30
-        ' it stays hidden.
-        If count = 30 Then
-            Me.CountDownProgressBar.Value = 0
+        ' The form is shown on the first tick with 30 seconds or fewer left, and its bar starts
+        ' where the ticks from 30 would have left it.
+        If 0 < count And count <= 30 And Not Me.Visible Then
+            Me.CountDownProgressBar.Value = 30 - count
             Me.Show()
             If My.Application.Log.TraceSource.Switch.Level.CompareTo(SourceLevels.All) >= 0 Then
                 My.Application.Log.WriteEntry(declaringType.Name & "." & method.Name & " end. NotifyForm.Show() FormCreateTime = " & _formCreateTime.ToString("yyyy/MM/dd HH:mm:ss"), TraceEventType.Information)

@@ -186,8 +186,13 @@ Public Partial Class ThisAddIn
                         End If
 
                         ' The key is the creation time to the whole second. Collection.Add throws
-                        ' if a form with the same key is already held, so only one notice per
+                        ' if a form with the same key is already held, so that notice (of the same
+                        ' mail sent again) is closed and replaced first; only one notice per
                         ' creation-time second can be kept.
+                        If notifyForms.Contains(GetDateTimeFormat(Mail.CreationTime)) Then
+                            notifyForms.Item(GetDateTimeFormat(Mail.CreationTime)).DeleteMail()
+                            notifyForms.Remove(GetDateTimeFormat(Mail.CreationTime))
+                        End If
                         notifyForms.Add(NotifyForm, GetDateTimeFormat(Mail.CreationTime))
 
                         If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
@@ -228,10 +233,12 @@ Public Partial Class ThisAddIn
         notifyForms.Remove(GetDateTimeFormat(creationTime))
 
         ' 送信トレイ内のメールを探し、作成時間が等しい場合インスペクターを表示する
-        For Each Mail As MailItem In outbox.Items
+        For Each Item As Object In outbox.Items
             ' This compares the full DateTime rather than the string key, so every outbox mail
-            ' with exactly this creation time is opened.
-            If Mail.CreationTime = creationTime Then
+            ' with exactly this creation time is opened. Items that are not mails (meeting or
+            ' task requests) are passed over.
+            Dim Mail As MailItem = TryCast(Item, MailItem)
+            If Mail IsNot Nothing AndAlso Mail.CreationTime = creationTime Then
                 Mail.Display()
             End If
         Next

@@ -68,6 +68,8 @@ Public Class AddInTests
         ' Notices are told apart by the mails' creation times, to the second.
         Dim first As Outlook.MailItem = NewMail(host, "First notice", "Hello")
         SendAnswering(first, Function(dialog) dialog.Send_Button)
+        ' Sent again, the mail gets a new notice in place of its first one.
+        SendAnswering(first, Function(dialog) dialog.Send_Button)
         WaitFor(Function() Now.Second <> first.CreationTime.Second, 2)
         Dim second As Outlook.MailItem = NewMail(host, "Second notice", "Hello")
         SendAnswering(second, Function(dialog) dialog.Send_Button)
@@ -79,7 +81,10 @@ Public Class AddInTests
         Assert.InRange(first.DeferredDeliveryTime - Now, TimeSpan.FromSeconds(27), TimeSpan.FromSeconds(31))
         Assert.Equal({"First notice", "Second notice"}, notices().Select(Function(notice) notice.LabelSubject.Text))
 
+        ' A meeting or task request in the Outbox is passed over.
+        outbox.Items.Add(New Object)
         notices()(0).ReCheck_Button.PerformClick()
+        outbox.Items.RemoveAt(outbox.Items.Count - 1)
         Assert.True(first.Displayed)
         Assert.False(second.Displayed)
 
@@ -87,6 +92,13 @@ Public Class AddInTests
         second.Move(host.Session.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderSentMail))
         Assert.True(secondNotice.IsDisposed)
         Assert.Empty(notices())
+
+        ' A notice with less than 30 seconds left shows itself on its first tick.
+        Dim late As New NotifyForm
+        late.SetNotifyInfo(Now, "Late notice", Now.AddSeconds(20))
+        WaitFor(Function() late.Visible, 3)
+        Assert.True(late.Visible)
+        late.DeleteMail()
     End Sub
 
 End Class

@@ -60,7 +60,7 @@ Public Class CheckRecipientsDialogTests
         ' after such an assignment.
         Settings.CheckRecipients = New System.Collections.Specialized.StringCollection From {"@example\.com$"}
         Dim result As New CheckResult
-        result.AddRecipientInfo(NewRecipientInfo("1", "Bob", "bob@example.org", Color.Red))
+        result.AddRecipientInfo(NewRecipientInfo("1", "Bob", "bob+news@example.org", Color.Red))
         result.AddRecipientInfo(NewRecipientInfo("1", "Alice", "alice@example.com", Color.Black))
 
         Using dialog As New CheckRecipientsDialog
@@ -73,14 +73,16 @@ Public Class CheckRecipientsDialogTests
             Dim closeMessage As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.OK
             Using New ModalAnswers(("CheckRecipientsDialog", Sub(f) addRow(0)), ("MessageBoxForm", closeMessage),
                                    ("CheckRecipientsDialog", Sub(f) addRow(1)), ("MessageBoxForm", closeMessage),
+                                   ("CheckRecipientsDialog", Sub(f) addRow(0)), ("MessageBoxForm", closeMessage),
                                    ("CheckRecipientsDialog", Sub(f) dialog.Send_Button.PerformClick()))
                 dialog.ShowDialog()
             End Using
 
-            Assert.Equal({"TO Bob bob@example.org Black", "TO Alice alice@example.com Black"}, RowTexts(dialog.DataGridViewRecipients))
+            Assert.Equal({"TO Bob bob+news@example.org Black", "TO Alice alice@example.com Black"}, RowTexts(dialog.DataGridViewRecipients))
         End Using
+        ' The address is saved as a pattern for itself alone, which then refuses it a second time.
         Settings.Reload()
-        Assert.Equal({"@example\.com$", "bob@example.org"}, Settings.CheckRecipients.Cast(Of String)())
+        Assert.Equal({"@example\.com$", "^bob\+news@example\.org$"}, Settings.CheckRecipients.Cast(Of String)())
     End Sub
 
 End Class

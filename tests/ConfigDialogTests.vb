@@ -1,3 +1,4 @@
+Imports System.Configuration
 Imports System.IO
 Imports AddIn = CheckRecipientsAddIn2007
 
@@ -124,6 +125,22 @@ Public Class ConfigDialogTests
 
             Assert.Equal({"secret"}, dialog.ListCheckBodyWord.Items.Cast(Of String)())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportSettingsCopiesTheFileWhenNoSettingsWereSavedYet()
+        ' Mono names the calling assembly in the path, so the add-in's file is the test's under the add-in's name.
+        Dim target As String = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.PerUserRoamingAndLocal).FilePath.Replace(
+            GetType(ConfigDialogTests).Assembly.GetName().Name, GetType(ConfigDialog).Assembly.GetName().Name)
+        If Directory.Exists(Path.GetDirectoryName(target)) Then Directory.Delete(Path.GetDirectoryName(target), True)
+        Dim source As String = Path.Combine(Path.GetTempPath(), "user.config")
+        File.WriteAllText(source, "<configuration />")
+
+        Using dialog As New ConfigDialog
+            dialog.Show()
+            Click(dialog.ImportConfigMenu, ("DialogForm", Sub(f) TestHost.OpenFile(f, source)), PressOK)
+        End Using
+        Assert.Equal("<configuration />", File.ReadAllText(target))
     End Sub
 
     <Fact>
