@@ -7,7 +7,7 @@ Public Class NotifyForm
     Public Event Ignore(ByVal creationTime As Date)
 
     Private Sub ReCheck_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReCheck_Button.Click
-        Dim method As System.Reflection.MethodInfo = CType(System.Reflection.MethodBase.GetCurrentMethod, System.Reflection.MethodInfo)
+        Dim method As System.Reflection.MethodInfo = System.Reflection.MethodBase.GetCurrentMethod
         Dim declaringType As System.Type = method.DeclaringType
         Me.DialogResult = Windows.Forms.DialogResult.Retry
         CountDownTimer.Stop()
@@ -16,20 +16,20 @@ Public Class NotifyForm
         RaiseEvent ReCheck(_CreationTime)
         Me.Close()
         Me.Dispose()
-        If My.Application.Log.TraceSource.Switch.Level.CompareTo(SourceLevels.All) >= 0 Then
+        If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
             My.Application.Log.WriteEntry(declaringType.Name & "." & method.Name & " end. FormCreateTime = " & _formCreateTime.ToString("yyyy/MM/dd HH:mm:ss"), TraceEventType.Verbose)
         End If
     End Sub
 
     Private Sub Ignore_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ignore_Button.Click
-        Dim method As System.Reflection.MethodInfo = CType(System.Reflection.MethodBase.GetCurrentMethod, System.Reflection.MethodInfo)
+        Dim method As System.Reflection.MethodInfo = System.Reflection.MethodBase.GetCurrentMethod
         Dim declaringType As System.Type = method.DeclaringType
         CountDownTimer.Stop()
         Me.DialogResult = Windows.Forms.DialogResult.Ignore
         RaiseEvent Ignore(_CreationTime)
         Me.Close()
         Me.Dispose()
-        If My.Application.Log.TraceSource.Switch.Level.CompareTo(SourceLevels.All) >= 0 Then
+        If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
             My.Application.Log.WriteEntry(declaringType.Name & "." & method.Name & " end. FormCreateTime = " & _formCreateTime.ToString("yyyy/MM/dd HH:mm:ss"), TraceEventType.Verbose)
         End If
     End Sub
@@ -53,21 +53,21 @@ Public Class NotifyForm
     ''' the countdown reaches 30.
     ''' </summary>
     Public Sub SetNotifyInfo(ByVal creationTime As Date, ByVal subject As String, ByVal deferredDeliveryTime As Date)
-        Dim method As System.Reflection.MethodInfo = CType(System.Reflection.MethodBase.GetCurrentMethod, System.Reflection.MethodInfo)
+        Dim method As System.Reflection.MethodInfo = System.Reflection.MethodBase.GetCurrentMethod
         Dim declaringType As System.Type = method.DeclaringType
         _CreationTime = creationTime
         Me.LabelSubject.Text = subject
         _DeferredDeliveryTime = deferredDeliveryTime
         AddHandler CountDownTimer.Tick, AddressOf CountDown
         CountDownTimer.Start()
-        If My.Application.Log.TraceSource.Switch.Level.CompareTo(SourceLevels.All) >= 0 Then
+        If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
             My.Application.Log.WriteEntry(declaringType.Name & "." & method.Name & " end. CountDown Start. FormCreateTime = " & _formCreateTime.ToString("yyyy/MM/dd HH:mm:ss"), TraceEventType.Verbose)
         End If
     End Sub
 
     '## Countdown表示
     Private Sub CountDown()
-        Dim method As System.Reflection.MethodInfo = CType(System.Reflection.MethodBase.GetCurrentMethod, System.Reflection.MethodInfo)
+        Dim method As System.Reflection.MethodInfo = System.Reflection.MethodBase.GetCurrentMethod
         Dim declaringType As System.Type = method.DeclaringType
         ' Whole seconds left until delivery; zero or negative once that time has passed.
         Dim count As Long = DateDiff(DateInterval.Second, Now, _DeferredDeliveryTime)
@@ -77,7 +77,7 @@ Public Class NotifyForm
         If 0 < count And count <= 30 And Not Me.Visible Then
             Me.CountDownProgressBar.Value = 30 - count
             Me.Show()
-            If My.Application.Log.TraceSource.Switch.Level.CompareTo(SourceLevels.All) >= 0 Then
+            If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
                 My.Application.Log.WriteEntry(declaringType.Name & "." & method.Name & " end. NotifyForm.Show() FormCreateTime = " & _formCreateTime.ToString("yyyy/MM/dd HH:mm:ss"), TraceEventType.Information)
             End If
         End If
@@ -93,7 +93,7 @@ Public Class NotifyForm
             RaiseEvent Ignore(_CreationTime)
             Me.Close()
             Me.Dispose()
-            If My.Application.Log.TraceSource.Switch.Level.CompareTo(SourceLevels.All) >= 0 Then
+            If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
                 My.Application.Log.WriteEntry(declaringType.Name & "." & method.Name & " end. NotifyForm.Ignore FormCreateTime = " & _formCreateTime.ToString("yyyy/MM/dd HH:mm:ss"), TraceEventType.Information)
             End If
         End If
@@ -103,12 +103,12 @@ Public Class NotifyForm
     ''' Closes without raising ReCheck or Ignore.
     ''' </summary>
     Public Sub DeleteMail()
-        Dim method As System.Reflection.MethodInfo = CType(System.Reflection.MethodBase.GetCurrentMethod, System.Reflection.MethodInfo)
+        Dim method As System.Reflection.MethodInfo = System.Reflection.MethodBase.GetCurrentMethod
         Dim declaringType As System.Type = method.DeclaringType
         CountDownTimer.Stop()
         Me.Close()
         Me.Dispose()
-        If My.Application.Log.TraceSource.Switch.Level.CompareTo(SourceLevels.All) >= 0 Then
+        If My.Application.Log.TraceSource.Switch.Level >= SourceLevels.All Then
             My.Application.Log.WriteEntry(declaringType.Name & "." & method.Name & " end. FormCreateTime = " & _formCreateTime.ToString("yyyy/MM/dd HH:mm:ss"), TraceEventType.Verbose)
         End If
     End Sub
