@@ -335,8 +335,7 @@ Public Class ConfigDialog
             UpDownDeferredDeliveryTime.Value = DeferredDeliveryTime
 
             ' The old format has no notify setting, so an import always leaves notification off.
-            Dim NotifyBeforeMailSend As Boolean = False
-            CheckNotify.Checked = NotifyBeforeMailSend
+            CheckNotify.Checked = False
 
             LoggingMenu.Checked = Debug
 

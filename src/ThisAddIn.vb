@@ -130,7 +130,7 @@ Public Partial Class ThisAddIn
             End If
 
             Dim CheckRecipientsDialog As New CheckRecipientsDialog
-            Dim CheckResult As New CheckResult
+            Dim CheckResult As CheckResult
             Dim CheckHandler As New CheckHandler
 
             ' チェック結果を取得
